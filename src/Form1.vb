@@ -197,9 +197,12 @@ errfunc:
 
             'ぼくの、わたしの名前
             TextBox6.Text = PTodayDATA(CDATAint).TBox6
+            DateTimePicker6.Value = CDtp
 
             '病名
             TextBox7.Text = PTodayDATA(CDATAint).TBox7
+            '病気になったかもしれない日
+            DateTimePicker1.Value = CDth
             '病気が治ったであろう日
             DateTimePicker2.Value = CDtti
 
