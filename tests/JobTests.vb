@@ -57,16 +57,11 @@ Public Class JobTests
 
     <Fact>
     Public Sub SaveAddsRecordsSortedByOnsetAndReplacesTheBrowsedOne()
-        Program.NewFolder()
-        Dim form = Program.Start()
-        form.TextBox6.Text = "たろう"
-        Program.Enter(form, "インフルエンザ", New Date(Y, 3, 1))
-        form.Button5.PerformClick()
-        Program.Enter(form, "かぜ", New Date(Y, 2, 1))
-        Assert.Equal({"かぜ", "インフルエンザ"}, Program.Illnesses("たろう", Y))
+        Dim form = Program.StartWith(New Date(Y, 3, 1), New Date(Y, 2, 1))
+        Assert.Equal({"b", "a"}, Program.Illnesses("たろう", Y))
         form.Button2.PerformClick()
         Program.Enter(form, "はしか", New Date(Y, 3, 1))
-        Assert.Equal({"かぜ", "はしか"}, Program.Illnesses("たろう", Y))
+        Assert.Equal({"b", "はしか"}, Program.Illnesses("たろう", Y))
     End Sub
 
     <Fact>
@@ -80,12 +75,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub BrowseStopsAtFirstAndLastAndTheCalendarFollows()
-        Program.NewFolder()
-        Dim form = Program.Start()
-        form.TextBox6.Text = "たろう"
-        Program.Enter(form, "a", New Date(Y, 1, 10))
-        form.Button5.PerformClick()
-        Program.Enter(form, "b", New Date(Y, 2, 10))
+        Dim form = Program.StartWith(New Date(Y, 1, 10), New Date(Y, 2, 10))
         For Each expected In {"a", "a", "b", "b"}
             If expected = "a" Then form.Button1.PerformClick() Else form.Button2.PerformClick()
             Assert.Equal(expected, form.TextBox7.Text)
@@ -95,14 +85,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub CalendarDayLoadsItsYearAndTheLastRecordNotAfterIt()
-        Program.NewFolder()
-        Dim form = Program.Start()
-        form.TextBox6.Text = "たろう"
-        Program.Enter(form, "a", New Date(Y - 1, Today.Month, 5))
-        form.Button5.PerformClick()
-        Program.Enter(form, "b", New Date(Y - 1, Today.Month, 20))
-        form.Button5.PerformClick()
-        Program.Enter(form, "c", New Date(Y, 1, 1))
+        Dim form = Program.StartWith(New Date(Y - 1, Today.Month, 5), New Date(Y - 1, Today.Month, 20), New Date(Y, 1, 1))
         form.MonthCalendar1.SetDate(New Date(Y - 1, Today.Month, 10))
         Assert.Equal("a", form.TextBox7.Text)
         form.MonthCalendar1.SetDate(New Date(Y - 1, Today.Month, 20))
@@ -112,12 +95,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub BlankRecordStartsAfterTheYearsRecords()
-        Program.NewFolder()
-        Dim form = Program.Start()
-        form.TextBox6.Text = "たろう"
-        Program.Enter(form, "a", New Date(Y, 1, 10))
-        form.Button5.PerformClick()
-        Program.Enter(form, "b", New Date(Y, 2, 10))
+        Dim form = Program.StartWith(New Date(Y, 1, 10), New Date(Y, 2, 10))
         form.RichTextBox1.Text = "熱"
         form.Button5.PerformClick()
         Assert.Equal("新規レコード", form.ToolStripStatusLabel1.Text)
@@ -128,31 +106,23 @@ Public Class JobTests
 
     <Fact>
     Public Sub NashiHidesTheDateAndIsSavedAndRestored()
-        Program.NewFolder()
-        Dim form = Program.Start()
-        form.TextBox6.Text = "たろう"
+        Dim form = Program.StartWith(New Date(Y, 1, 10), New Date(Y, 2, 10))
         form.CheckBox1.Checked = True
         Assert.False(form.DateTimePicker3.Visible)
         form.CheckBox1.Checked = False
         Assert.True(form.DateTimePicker3.Visible)
         form.CheckBox2.Checked = True
-        Program.Enter(form, "a", New Date(Y, 1, 10))
-        form.Button5.PerformClick()
-        Program.Enter(form, "b", New Date(Y, 2, 10))
+        form.Button3.PerformClick()
         form.Button1.PerformClick()
-        Assert.Equal({"a", "False", "True"}, {form.TextBox7.Text, form.CheckBox1.Checked.ToString, form.CheckBox2.Checked.ToString})
+        form.Button2.PerformClick()
+        Assert.Equal({"b", "False", "True"}, {form.TextBox7.Text, form.CheckBox1.Checked.ToString, form.CheckBox2.Checked.ToString})
         Assert.Equal({True, False}, {form.DateTimePicker3.Visible, form.DateTimePicker4.Visible})
     End Sub
 
     <Fact>
     Public Sub MoveToAnotherYearLeavesTheOldYearAndDeletesItsEmptyFile()
-        Program.NewFolder()
-        Dim form = Program.Start()
-        form.TextBox6.Text = "たろう"
+        Dim form = Program.StartWith(New Date(Y, Today.Month, 1), Today.AddHours(12))
         Dim other = Today.AddYears(-1).AddMonths(-1)
-        Program.Enter(form, "a", New Date(Y, Today.Month, 1))
-        form.Button5.PerformClick()
-        Program.Enter(form, "b", Today.AddHours(12))
         Assert.Equal({"対象のレコードを別の年に以降します。(元の年から削除します。)"}, Program.Modals(Sub() form.DateTimePicker1.Value = other))
         Assert.Equal({"a"}, Program.Illnesses("たろう", Y))
         Assert.Equal({"b"}, Program.Illnesses("たろう", other.Year))

@@ -65,6 +65,21 @@ Friend Class Program
         Return seen
     End Function
 
+    ''' <summary>
+    ''' Starts in a new folder and saves, under the name たろう, one record for each onset date:
+    ''' the start's blank record first, then one blank record (空白に戻す。) each, named a, b, c...
+    ''' </summary>
+    Friend Shared Function StartWith(ParamArray onsets As Date()) As Form1
+        NewFolder()
+        Dim form = Start()
+        form.TextBox6.Text = "たろう"
+        For i = 0 To onsets.Length - 1
+            If i > 0 Then form.Button5.PerformClick()
+            Enter(form, ChrW(AscW("a"c) + i), onsets(i))
+        Next
+        Return form
+    End Function
+
     ''' <summary>The illnesses in NAME/YEAR.txt, read as Shift_JIS, in the order of the file.</summary>
     Friend Shared Function Illnesses(name As String, year As Integer) As String()
         Dim lines = File.ReadAllLines(Path.Combine(name, year & ".txt"), Encoding.GetEncoding("shift_jis"))
