@@ -425,15 +425,13 @@ errfunc:
     Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker1.ValueChanged
         ' Kept here because the year-move path below overwrites the label.
         Dim sco As String = ToolStripStatusLabel1.Text
-        ' The year-move path is taken only when the year and the month both differ from the
-        ' record's. For example, 2023/05/10 to 2024/06/01 moves the record, but 2023/05/10 to
-        ' 2024/05/20 does not.
+        ' The year-move path is taken whenever the year differs from the record's, e.g. 2023/05/10 to 2024/05/20.
         If DateTimePicker1.Value.Date <> CDate(PTodayDATA(CDATAint).DTimePicker1).Date Then
             'マンスリーカレンダー：DateのYearとMonth単位の為1日単位にしている。
             '年変更が起きた日   ：データであるCDATAintMAXの1つ目の時はその時点での年月日を残さない。
             '更新がある度   CDATAintMAX = の更新をする必要がある。
             '年変更に関する追記
-            If Not (DateTimePicker1.Value.Year = CDate(PTodayDATA(CDATAint).DTimePicker1).Year) And Not (DateTimePicker1.Value.Month = CDate(PTodayDATA(CDATAint).DTimePicker1).Month) And ToolStripStatusLabel1.Text <> "年変更" Then
+            If Not (DateTimePicker1.Value.Year = CDate(PTodayDATA(CDATAint).DTimePicker1).Year) And ToolStripStatusLabel1.Text <> "年変更" Then
                 'DateTimePicker1の値と選択されたデータの値が異なっている場合
                 'CDATAintの値が全てのデータを残す作りではない為、
                 PTodayDATA(0).DTimePicker1 = PTodayDATA(CDATAint).DTimePicker1
@@ -896,8 +894,8 @@ errfunc:
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        ' The limit is 150 records; at 150 the button does nothing.
-        If CDATAintMAX < 150 Then
+        ' The limit is 149 records; at 149 the button does nothing.
+        If CDATAintMAX < 149 Then
             CDATAintMAX += 1
             If PTodayDATA(CDATAintMAX).FEnd = "★END★" And PTodayDATA(CDATAintMAX + 1).FEnd = "" Then
                 CDATAintMAX -= 1

@@ -102,6 +102,13 @@ Public Class JobTests
         Assert.Equal({"", "", True}, {form.TextBox7.Text, form.RichTextBox1.Text, form.CheckBox1.Checked})
         Program.Enter(form, "c", New Date(Y, 3, 10))
         Assert.Equal({"a", "b", "c"}, Program.Illnesses("たろう", Y))
+        ' Filled up to the 149 records that a year holds, the button makes no further record.
+        Dim yearFile = Path.Combine("たろう", Y & ".txt")
+        Dim lines = File.ReadAllLines(yearFile, Text.Encoding.GetEncoding("shift_jis"))
+        File.WriteAllLines(yearFile, lines.Concat(Enumerable.Repeat(lines.Skip(1).Take(15), 146).SelectMany(Function(record) record)), Text.Encoding.GetEncoding("shift_jis"))
+        form.MonthCalendar1.SetDate(New Date(Y, 1, 10))
+        form.Button5.PerformClick()
+        Assert.Equal(149, Program.Illnesses("たろう", Y).Length)
     End Sub
 
     <Fact>
@@ -123,7 +130,8 @@ Public Class JobTests
     Public Sub MoveToAnotherYearLeavesTheOldYearAndDeletesItsEmptyFile()
         Dim form = Program.StartWith(New Date(Y, Today.Month, 1), Today.AddHours(12))
         Dim other = Today.AddYears(-1).AddMonths(-1)
-        Assert.Equal({"対象のレコードを別の年に以降します。(元の年から削除します。)"}, Program.Modals(Sub() form.DateTimePicker1.Value = other))
+        Dim moved = {"対象のレコードを別の年に以降します。(元の年から削除します。)"}
+        Assert.Equal(moved, Program.Modals(Sub() form.DateTimePicker1.Value = other))
         Assert.Equal({"a"}, Program.Illnesses("たろう", Y))
         Assert.Equal({"b"}, Program.Illnesses("たろう", other.Year))
         form.MonthCalendar1.SetDate(New Date(Y, Today.Month, 1))
@@ -131,5 +139,9 @@ Public Class JobTests
         Program.Modals(Sub() form.DateTimePicker1.Value = other.AddHours(1))
         Assert.False(File.Exists(Path.Combine("たろう", Y & ".txt")))
         Assert.Equal({"b", "a"}, Program.Illnesses("たろう", other.Year))
+        ' The same month of another year moves it as well.
+        Assert.Equal(moved, Program.Modals(Sub() form.DateTimePicker1.Value = other.AddYears(1)))
+        Assert.Equal({"b"}, Program.Illnesses("たろう", other.Year))
+        Assert.Equal({"a"}, Program.Illnesses("たろう", other.Year + 1))
     End Sub
 End Class
