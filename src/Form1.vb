@@ -81,9 +81,7 @@ errfunc:
         ' An error shows only its number and execution continues with the next statement. Later
         ' steps then run on whatever was already set.
         On Error GoTo errfunc
-        Dim temp As Integer = FreeFile()         'ファイルの番号(FileNumber)として未使用の番号を取得
-        Dim input As String = ""
-        Dim EStFl As String = ESTARTF()
+        ESTARTF()
         MonthCalendar1.TodayDate = Date.Now
         CDATAint = 0
         ' The name file holds one record, the one on screen at the last exit, with no header line.
