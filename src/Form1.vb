@@ -422,7 +422,7 @@ errfunc:
 
     Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker1.ValueChanged
         ' Kept here because the year-move path below overwrites the label.
-        Dim sco As String = ToolStripStatusLabel1.Text
+        Dim SavedStatus As String = ToolStripStatusLabel1.Text
         ' The year-move path is taken whenever the year differs from the record's, e.g. 2023/05/10 to 2024/05/20.
         If DateTimePicker1.Value.Date <> CDate(PTodayDATA(CDATAint).DTimePicker1).Date Then
             'マンスリーカレンダー：DateのYearとMonth単位の為1日単位にしている。
@@ -451,9 +451,9 @@ errfunc:
                 ToolStripStatusLabel1.Text = "新規レコード"
                 CBtton(False)
                 ' Leaves the label empty after a move instead of restoring the previous state.
-                sco = ""
+                SavedStatus = ""
             End If
-            ToolStripStatusLabel1.Text = sco
+            ToolStripStatusLabel1.Text = SavedStatus
             CDATACge = "Change"
         End If
     End Sub
@@ -515,9 +515,9 @@ errfunc:
         End If
 
         '年ごとファイル変更なし保存
-        Dim Min As Integer
-        Min = CDate(PTodayDATA(0).DTimePicker1).Year
-        Dim OldNmf As String = ".\" & TextBox6.Text & "\" & Min & ".txt"
+        Dim OldYear As Integer
+        OldYear = CDate(PTodayDATA(0).DTimePicker1).Year
+        Dim OldNmf As String = ".\" & TextBox6.Text & "\" & OldYear & ".txt"
         ' A file is deleted only during a year move, and only when slot 0's FEnd was cleared,
         ' because every full run sets it back to ★END★ at the end.
         If PTodayDATA(0).FEnd = "" And ToolStripStatusLabel1.Text = "年変更" And System.IO.File.Exists(OldNmf) = True Then
@@ -525,11 +525,11 @@ errfunc:
         End If
 
         '分岐より前に入力されたDateTimePicker1.Value.Yearでファイルを比較する
-        Dim YearG As Integer = DateTimePicker1.Value.Year
+        Dim ReadYear As Integer = DateTimePicker1.Value.Year
         If chg = True Then '変化がある場合マンスリーカレンダー優先
-            YearG = MonthCalendar1.SelectionStart.Year
+            ReadYear = MonthCalendar1.SelectionStart.Year
         End If
-        Dim NFnames As String = ".\" & TextBox6.Text & "\" & YearG & ".txt"
+        Dim NFnames As String = ".\" & TextBox6.Text & "\" & ReadYear & ".txt"
         ' An existing year file replaces the slots with its contents. During a year move, the
         ' slots already in memory are kept.
         If System.IO.File.Exists(NFnames) = True And ToolStripStatusLabel1.Text <> "年変更" Then
@@ -730,16 +730,16 @@ errfunc:
             cnt2 = cnt2 + 1
         Loop
         If CDATACge = "Change" Then
-            ' YearC is read from slot 0 before the next line overwrites slot 0 with the current
-            ' record's date.
-            Dim YearC As Integer = CDate(PTodayDATA(CDATAint).DTimePicker1).Year
-            If ToolStripStatusLabel1.Text = "年変更" Then YearC = CDate(PTodayDATA(0).DTimePicker1).Year
+            ' WriteYear is read from slot 0 before the next line overwrites slot 0 with the
+            ' current record's date.
+            Dim WriteYear As Integer = CDate(PTodayDATA(CDATAint).DTimePicker1).Year
+            If ToolStripStatusLabel1.Text = "年変更" Then WriteYear = CDate(PTodayDATA(0).DTimePicker1).Year
             PTodayDATA(0).DTimePicker1 = Format(CDate(PTodayDATA(CDATAint).DTimePicker1), "yyyy/MM/dd HH:mm:ss")
             If chg = True Then '変化がある場合マンスリーカレンダー優先
-                YearC = MonthCalendar1.SelectionStart.Year
+                WriteYear = MonthCalendar1.SelectionStart.Year
             End If
-            Dim SIdata As Integer = 0
-            Dim NFname As String = ".\" & TextBox6.Text & "\" & YearC & ".txt"
+            Dim WrittenCount As Integer = 0
+            Dim NFname As String = ".\" & TextBox6.Text & "\" & WriteYear & ".txt"
             Using writer As New System.IO.StreamWriter(NFname, False,
                      System.Text.Encoding.GetEncoding("shift_jis"))
                 Dim RegData As Integer = 0
@@ -766,12 +766,12 @@ errfunc:
                         writer.WriteLine("★START★")
                         writer.WriteLine(PTodayDATA(RegData).RTextBox1)
                         writer.WriteLine("★END★")
-                        SIdata += 1
+                        WrittenCount += 1
                     End If
                 Loop
             End Using
             ' A year with no records left has its file removed.
-            If SIdata = 0 Then
+            If WrittenCount = 0 Then
                 System.IO.File.Delete(NFname)
             Else
                 ToolStripStatusLabel1.Text = ""
