@@ -180,29 +180,29 @@ errfunc:
             End Using
 
             '仮の使用
-            Dim CDtp As Date = Today
-            Dim CDth As Date = Today
-            Dim CDtti As Date = Today
-            Dim CDthg As Date = Today
-            Dim CDtho As Date = Today
-            Dim CDths As Date = Today
-            Date.TryParse(PTodayDATA(CDATAint).DTimePicker6, CDtp)
-            Date.TryParse(PTodayDATA(CDATAint).DTimePicker1, CDth)
-            Date.TryParse(PTodayDATA(CDATAint).DTimePicker2, CDtti)
-            Date.TryParse(PTodayDATA(CDATAint).DTimePicker3, CDthg)
-            Date.TryParse(PTodayDATA(CDATAint).DTimePicker4, CDtho)
-            Date.TryParse(PTodayDATA(CDATAint).DTimePicker5, CDths)
+            Dim LastInputDate As Date = Today
+            Dim OnsetDate As Date = Today
+            Dim CureDate As Date = Today
+            Dim InjectionDate As Date = Today
+            Dim MedicineDate As Date = Today
+            Dim SurgeryDate As Date = Today
+            Date.TryParse(PTodayDATA(CDATAint).DTimePicker6, LastInputDate)
+            Date.TryParse(PTodayDATA(CDATAint).DTimePicker1, OnsetDate)
+            Date.TryParse(PTodayDATA(CDATAint).DTimePicker2, CureDate)
+            Date.TryParse(PTodayDATA(CDATAint).DTimePicker3, InjectionDate)
+            Date.TryParse(PTodayDATA(CDATAint).DTimePicker4, MedicineDate)
+            Date.TryParse(PTodayDATA(CDATAint).DTimePicker5, SurgeryDate)
 
             'ぼくの、わたしの名前
             TextBox6.Text = PTodayDATA(CDATAint).TBox6
-            DateTimePicker6.Value = CDtp
+            DateTimePicker6.Value = LastInputDate
 
             '病名
             TextBox7.Text = PTodayDATA(CDATAint).TBox7
             '病気になったかもしれない日
-            DateTimePicker1.Value = CDth
+            DateTimePicker1.Value = OnsetDate
             '病気が治ったであろう日
-            DateTimePicker2.Value = CDtti
+            DateTimePicker2.Value = CureDate
 
             If PTodayDATA(CDATAint).CBox1 = "True" Then
                 CheckBox1.Checked = True
@@ -211,7 +211,7 @@ errfunc:
             End If
 
             '注射を打った日(予防接種含む)
-            DateTimePicker3.Value = CDthg
+            DateTimePicker3.Value = InjectionDate
 
             If PTodayDATA(CDATAint).CBox2 = "True" Then
                 CheckBox2.Checked = True
@@ -220,7 +220,7 @@ errfunc:
             End If
 
             '薬を飲み始めた日
-            DateTimePicker4.Value = CDtho
+            DateTimePicker4.Value = MedicineDate
 
             If PTodayDATA(CDATAint).CBox3 = "True" Then
                 CheckBox3.Checked = True
@@ -229,7 +229,7 @@ errfunc:
             End If
 
             '手術をした日
-            DateTimePicker5.Value = CDths
+            DateTimePicker5.Value = SurgeryDate
 
             '病気になった理由や感想等
             RichTextBox1.Text = PTodayDATA(CDATAint).RTextBox1
@@ -837,27 +837,27 @@ errfunc:
         End If
 
         'ぼくの、わたしの名前
-        Dim CDtp1 As Date = Today
-        Dim CDth1 As Date = Today
-        Dim CDtti1 As Date = Today
-        Dim CDthg1 As Date = Today
-        Dim CDtho1 As Date = Today
-        Dim CDths1 As Date = Today
-        Date.TryParse(PTodayDATA(CDATAint).DTimePicker6, CDtp1)
-        Date.TryParse(PTodayDATA(CDATAint).DTimePicker1, CDth1)
-        Date.TryParse(PTodayDATA(CDATAint).DTimePicker2, CDtti1)
-        Date.TryParse(PTodayDATA(CDATAint).DTimePicker3, CDthg1)
-        Date.TryParse(PTodayDATA(CDATAint).DTimePicker4, CDtho1)
-        Date.TryParse(PTodayDATA(CDATAint).DTimePicker5, CDths1)
+        Dim LastInputDate As Date = Today
+        Dim OnsetDate As Date = Today
+        Dim CureDate As Date = Today
+        Dim InjectionDate As Date = Today
+        Dim MedicineDate As Date = Today
+        Dim SurgeryDate As Date = Today
+        Date.TryParse(PTodayDATA(CDATAint).DTimePicker6, LastInputDate)
+        Date.TryParse(PTodayDATA(CDATAint).DTimePicker1, OnsetDate)
+        Date.TryParse(PTodayDATA(CDATAint).DTimePicker2, CureDate)
+        Date.TryParse(PTodayDATA(CDATAint).DTimePicker3, InjectionDate)
+        Date.TryParse(PTodayDATA(CDATAint).DTimePicker4, MedicineDate)
+        Date.TryParse(PTodayDATA(CDATAint).DTimePicker5, SurgeryDate)
         TextBox6.Text = PTodayDATA(CDATAint).TBox6
-        DateTimePicker6.Value = CDtp1
+        DateTimePicker6.Value = LastInputDate
 
         '病名
         TextBox7.Text = PTodayDATA(CDATAint).TBox7
         '病気になったかもしれない日
-        DateTimePicker1.Value = CDth1
+        DateTimePicker1.Value = OnsetDate
         '病気が治ったであろう日
-        DateTimePicker2.Value = CDtti1
+        DateTimePicker2.Value = CureDate
 
         If PTodayDATA(CDATAint).CBox1 = "True" Then
             CheckBox1.Checked = True
@@ -866,7 +866,7 @@ errfunc:
         End If
 
         '注射を打った日(予防接種含む)
-        DateTimePicker3.Value = CDthg1
+        DateTimePicker3.Value = InjectionDate
 
         If PTodayDATA(CDATAint).CBox2 = "True" Then
             CheckBox2.Checked = True
@@ -875,7 +875,7 @@ errfunc:
         End If
 
         '薬を飲み始めた日
-        DateTimePicker4.Value = CDtho1
+        DateTimePicker4.Value = MedicineDate
 
         If PTodayDATA(CDATAint).CBox3 = "True" Then
             CheckBox3.Checked = True
@@ -884,7 +884,7 @@ errfunc:
         End If
 
         '手術をした日
-        DateTimePicker5.Value = CDths1
+        DateTimePicker5.Value = SurgeryDate
 
         '病気になった理由や感想等
         RichTextBox1.Text = PTodayDATA(CDATAint).RTextBox1
