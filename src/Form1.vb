@@ -666,7 +666,6 @@ errfunc:
         Dim cnt1 As Integer = 1
         Dim cnt2 As Integer = 1
         Dim rnt As Integer = 1
-        Const PSW As Integer = 1
         Dim PTodayDATArep As TodayDATA
         PTodayDATArep.TBox6 = ""
         PTodayDATArep.DTimePicker6 = ""
@@ -702,9 +701,7 @@ errfunc:
             ' Insertion sort: the record at cnt2 is swapped down while the record before it has a
             ' later start date.
             rnt = cnt2
-            ' PSW is 1 and And is bitwise here. 1 And True (-1) is 1, and 1 And False (0) is 0, so
-            ' the loop runs while rnt >= 2.
-            Do While PSW And rnt >= 2
+            Do While rnt >= 2
                 ' Start dates are compared as text. This orders them by time only when both are
                 ' zero-padded yyyy/MM/dd HH:mm:ss, for example "2023/03/10 08:00:00" < "2023/11/02
                 ' 00:00:00".
