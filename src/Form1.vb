@@ -423,7 +423,8 @@ errfunc:
     Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker1.ValueChanged
         ' Kept here because the year-move path below overwrites the label.
         Dim SavedStatus As String = ToolStripStatusLabel1.Text
-        ' The year-move path is taken whenever the year differs from the record's, e.g. 2023/05/10 to 2024/05/20.
+        ' The year-move path is taken whenever the year differs from the record's. For example,
+        ' 2023/05/10 to 2024/05/20 moves the record.
         If DateTimePicker1.Value.Date <> CDate(PTodayDATA(CDATAint).DTimePicker1).Date Then
             'マンスリーカレンダー：DateのYearとMonth単位の為1日単位にしている。
             '年変更が起きた日   ：データであるCDATAintMAXの1つ目の時はその時点での年月日を残さない。
